@@ -60,6 +60,15 @@ HandleError:
         SetDirty()
     End Sub
 
+    Private Sub _optOnlyPrompt_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _optOnlyPrompt_0.CheckedChanged, _optOnlyPrompt_1.CheckedChanged
+        If _optOnlyPrompt_0.Checked = True Then
+            TextKeywordsDisable()
+        Else
+            TextKeywordsEnable()
+        End If
+        SetDirty()
+    End Sub
+
     Private Sub TextKeywordsDisable()
         txtKeywordList.Enabled = False
     End Sub
@@ -69,6 +78,10 @@ HandleError:
     End Sub
 
     Private Sub txtKeywordList_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtKeywordList.TextChanged
+        SetDirty()
+    End Sub
+
+    Private Sub txtExceptionsList_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtExceptionsList.TextChanged
         SetDirty()
     End Sub
 

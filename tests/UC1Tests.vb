@@ -118,6 +118,29 @@ Public Class UC1Tests
     End Sub
 
     <Fact>
+    Public Sub ChoosingTheOptionAndTypingAnExceptionMarkThePageDirty()
+        Dim host As New TestHost
+        Dim page = Open(host)
+
+        CType(Find(page, "_optOnlyPrompt_0"), RadioButton).PerformClick()
+        Assert.True(page.Dirty)
+        Assert.True(host.StatusChanges > 0)
+        Assert.False(Find(page, "txtKeywordList").Enabled)
+        page.Apply()
+        Assert.Equal("1", Stored("AlwaysPrompt"))
+
+        host.StatusChanges = 0
+        Find(page, "txtExceptionsList").Text = "noreply"
+        Assert.True(page.Dirty)
+        Assert.True(host.StatusChanges > 0)
+        page.Apply()
+        Assert.Equal("noreply", Stored("ExceptionsList"))
+
+        CType(Find(page, "_optOnlyPrompt_1"), RadioButton).PerformClick()
+        Assert.True(Find(page, "txtKeywordList").Enabled)
+    End Sub
+
+    <Fact>
     Public Sub StoredValuesThatDoNotConvertAreReportedWithTheirStep()
         Store("AlwaysPrompt", "abc")
         Open(New TestHost)
