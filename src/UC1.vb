@@ -301,10 +301,8 @@ LoadError:
         ' Collection raises an error.
         m_helpTexts = New Collection
         m_helpTexts.Add(YSUtil_GetHelpForControl(m_langStrings, 0), txtKeywordList.Name)
-        ' These keys carry a "0" or "1" suffix, so a lookup must pass the name plus that digit.
-        ' The plain control name does not match them.
-        m_helpTexts.Add(YSUtil_GetHelpForControl(m_langStrings, 1), _optOnlyPrompt_0.Name & "0")
-        m_helpTexts.Add(YSUtil_GetHelpForControl(m_langStrings, 3), _optOnlyPrompt_1.Name & "1")
+        m_helpTexts.Add(YSUtil_GetHelpForControl(m_langStrings, 1), _optOnlyPrompt_0.Name)
+        m_helpTexts.Add(YSUtil_GetHelpForControl(m_langStrings, 3), _optOnlyPrompt_1.Name)
         m_helpTexts.Add(YSUtil_GetHelpForControl(m_langStrings, 5), Frame1.Name)
         m_helpTexts.Add(YSUtil_GetHelpForControl(m_langStrings, 22), chkBlankSubjectWarningWanted.Name)
         ' The label and the numeric box share one help text under different keys, so hovering over
@@ -321,8 +319,12 @@ LoadError:
         HandleMouseMove((chkBlankSubjectWarningWanted.Name))
     End Sub
 
-    Private Sub txtKeywordList_MouseMove(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub txtKeywordList_MouseMove(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles txtKeywordList.MouseMove
         HandleMouseMove((txtKeywordList.Name))
+    End Sub
+
+    Private Sub _optOnlyPrompt_MouseMove(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles _optOnlyPrompt_0.MouseMove, _optOnlyPrompt_1.MouseMove
+        HandleMouseMove((eventSender.Name))
     End Sub
 
     Private Sub txtNormalAttachmentCount_MouseMove(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles txtNormalAttachmentCount.MouseMove

@@ -157,6 +157,28 @@ Public Class UC1Tests
         Assert.Equal("attached", Find(page, "txtKeywordList").Text)
     End Sub
 
+    Private Shared Sub MoveMouseOver(ByVal thePage As IModulePropAPI, ByVal theName As String)
+        GetType(Control).GetMethod("OnMouseMove", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+            Invoke(Find(thePage, theName), {New MouseEventArgs(MouseButtons.None, 0, 1, 1, 0)})
+    End Sub
+
+    <Fact>
+    Public Sub HotHelpIsSentOncePerControlUntilReset()
+        Dim host As New TestHost
+        Dim page = Open(host)
+        host.HotHelps.Clear()
+
+        MoveMouseOver(page, "txtKeywordList")
+        MoveMouseOver(page, "txtKeywordList")
+        MoveMouseOver(page, "_optOnlyPrompt_0")
+        MoveMouseOver(page, "_optOnlyPrompt_1")
+        MoveMouseOver(page, "txtNormalAttachmentCount")
+        Assert.Equal("ok", page.SendPropMessage("ResetHelpText", ""))
+        MoveMouseOver(page, "txtNormalAttachmentCount")
+
+        Assert.Equal({LanguageString(0), LanguageString(1), LanguageString(3), LanguageString(26), LanguageString(26)}, host.HotHelps)
+    End Sub
+
     <Fact>
     Public Sub EnabledDisablesAndEnablesEveryControl()
         Dim page = Open(New TestHost)
