@@ -173,6 +173,8 @@ Public Class UC1Tests
         MoveMouseOver(page, "_optOnlyPrompt_0")
         MoveMouseOver(page, "_optOnlyPrompt_1")
         MoveMouseOver(page, "txtNormalAttachmentCount")
+        Assert.Equal("ok", page.SendPropMessage("Other", ""))
+        MoveMouseOver(page, "txtNormalAttachmentCount")
         Assert.Equal("ok", page.SendPropMessage("ResetHelpText", ""))
         MoveMouseOver(page, "txtNormalAttachmentCount")
 
