@@ -18,7 +18,7 @@ Namespace ElnetoShared
         End Sub
 
         Public Function YSUtil_GetHelpForControl(ByVal theStrings As Collection, ByVal theKey As Object) As String
-            If theStrings Is Nothing OrElse Not theStrings.Contains(CStr(theKey)) Then Return ""
+            If Not theStrings.Contains(CStr(theKey)) Then Return ""
             Return CStr(theStrings(CStr(theKey)))
         End Function
 
