@@ -89,7 +89,7 @@ HandleError:
         SetDirty()
     End Sub
 
-    Private Sub UserControl_Show(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub UC1_Load(sender As Object, e As EventArgs) Handles Me.Load
         ' Loading sets control values, which fires the change handlers. This flag stops those
         ' handlers from marking the page dirty or notifying the host with values the user never
         ' edited.
