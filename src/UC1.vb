@@ -179,7 +179,6 @@ HandleError:
 
         Dim lastLineNumber As Integer = 6
         Dim tempAlwaysPrompt As Integer = 0
-        Dim tempKeywords As String
         On Error GoTo LoadError
 
         ' GetSetting returns a string that is converted to Integer here. A stored value that is
@@ -195,8 +194,7 @@ HandleError:
         End If
 
         lastLineNumber = 8
-        tempKeywords = GetSetting(YSUtil_GetAppTitle, m_section, m_prefKeywords, "Not Found")
-        txtKeywordList.Text = tempKeywords
+        txtKeywordList.Text = GetSetting(YSUtil_GetAppTitle, m_section, m_prefKeywords, "Not Found")
 
         ' The keyword box is editable only when prompting depends on keywords.
         If _optOnlyPrompt_0.Checked = True Then
@@ -262,8 +260,6 @@ LoadError:
     End Sub
 
     Private Sub HandleMouseMove(ByRef theControlName As String)
-        Dim tempName As String
-
         '------------------------------------------------------------------------
         ' inputs:
         '   is designed to be called from a "MouseMove" for each control on
@@ -284,14 +280,12 @@ LoadError:
             If theControlName = "" Then
                 ' reset object hot help name
                 m_lastHotHelp = ""
-                tempName = ""
-                m_host.SetHotHelp(tempName, m_errorState)
+                m_host.SetHotHelp("", m_errorState)
             ElseIf m_lastHotHelp <> theControlName Then
                 m_lastHotHelp = theControlName
                 ' lookup the help text based on the object name
-                tempName = YSUtil_GetHelpForControl(m_helpTexts, theControlName)
                 ' call back so we are written to the object's text only
-                m_host.SetHotHelp(tempName, m_errorState)
+                m_host.SetHotHelp(YSUtil_GetHelpForControl(m_helpTexts, theControlName), m_errorState)
             End If
         End If
     End Sub
