@@ -209,12 +209,12 @@ HandleError:
         lastLineNumber = 12
         ' The check state is stored as its enum number (0 unchecked, 1 checked, 2 indeterminate)
         ' and converted back with CShort.
-        chkBlankSubjectWarningWanted.CheckState = CShort(GetSetting(YSUtil_GetAppTitle, m_section, m_prefBlankSubjectWarningWanted, CStr(0)))
+        chkBlankSubjectWarningWanted.CheckState = CShort(GetSetting(YSUtil_GetAppTitle, m_section, m_prefBlankSubjectWarningWanted, "0"))
 
         lastLineNumber = 14
         ' The count is saved from the control's text, so the stored string must convert to the
         ' Integer data type set on this control.
-        txtNormalAttachmentCount.Value = GetSetting(YSUtil_GetAppTitle, m_section, m_prefNormalAttachmentCount, CStr(0))
+        txtNormalAttachmentCount.Value = GetSetting(YSUtil_GetAppTitle, m_section, m_prefNormalAttachmentCount, "0")
         txtNormalAttachmentCount.ShowDropDownButton = False
         Exit Sub
 
